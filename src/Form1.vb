@@ -52,19 +52,19 @@ Public Class Form1
                 ' hides it.
                 Select Case Me.txtBoxType.Text
                     Case "0" 'land leader 
-                        Me.LeaderBGImage.Image = Image.FromFile(strPath & "\Land_Leader.jpg")
+                        Me.LeaderBGImage.Image = Image.FromFile(Path.Combine(strPath, "Land_Leader.jpg"))
                     Case "1" 'navy leader
-                        Me.LeaderBGImage.Image = Image.FromFile(strPath & "\Naval_Leader.jpg")
+                        Me.LeaderBGImage.Image = Image.FromFile(Path.Combine(strPath, "Naval_Leader.jpg"))
                     Case "2" 'Airforce leader
-                        Me.LeaderBGImage.Image = Image.FromFile(strPath & "\Air_Leader.jpg")
+                        Me.LeaderBGImage.Image = Image.FromFile(Path.Combine(strPath, "Air_Leader.jpg"))
                     Case Else
                         LeaderBGImage.Visible = False
                 End Select
 
-                ' Portraits are read from <path3>\<Picture>.bmp. A missing file hides the portrait
+                ' Portraits are read from <Path3>/<Picture>.bmp. A missing file hides the portrait
                 ' box.
-                If System.IO.File.Exists(ReadFromRegistry("path3") & "\" & txtBoxPicture.Text & ".bmp") = True Then
-                    LeaderPicture.Image = Image.FromFile(ReadFromRegistry("path3") & "\" & txtBoxPicture.Text & ".bmp")
+                If System.IO.File.Exists(ReadFromRegistry("Path3") & Path.DirectorySeparatorChar & txtBoxPicture.Text & ".bmp") = True Then
+                    LeaderPicture.Image = Image.FromFile(ReadFromRegistry("Path3") & Path.DirectorySeparatorChar & txtBoxPicture.Text & ".bmp")
                 Else
                     LeaderPicture.Visible = False
                 End If
@@ -81,6 +81,7 @@ Public Class Form1
         If e.Button.Text = "Save" Then SaveFile()
         If e.Button.Text = "Add" Then AddLeader()
         If e.Button.Text = "Del" Then RemoveLeader()
+        If e.Button.Text = "Help" Then MenuItem7.PerformClick()
     End Sub
 
     ''' <summary>
@@ -446,6 +447,10 @@ Public Class Form1
         OpenFile()
     End Sub
 
+    Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
+        SaveFile()
+    End Sub
+
     Private Sub txtboxRank_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtboxRank.TextChanged
         If ListView1.SelectedItems.Count > 0 Then
             ListView1.Items(ListView1.SelectedItems.Item(0).Index).SubItems(3).Text = txtboxRank.Text
@@ -509,6 +514,10 @@ Public Class Form1
         OpenFile()
     End Sub
 
+    Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
+        SaveFile()
+    End Sub
+
     Private Sub MenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem17.Click
         If ListView1.Items.Count > 0 Then
             Dim i As Integer
@@ -545,9 +554,7 @@ Public Class Form1
     Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim ds As DialogResult
         ds = MessageBox.Show("This will exit your application. All unsaved changes will be lost." & vbCrLf & vbCrLf & "Do you wish to continue?", "HOI Leader Editor", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-        If ds = DialogResult.Yes Then
-            Application.Exit()
-        Else
+        If ds = DialogResult.No Then
             e.Cancel = True
         End If
     End Sub
@@ -607,7 +614,7 @@ Public Class Form1
             OpenFileDialog1.Filter = "Bmp files (*.bmp)|*.bmp"
             OpenFileDialog1.FilterIndex = 1
             OpenFileDialog1.FileName = ""
-            OpenFileDialog1.InitialDirectory = ReadFromRegistry("path3")
+            OpenFileDialog1.InitialDirectory = ReadFromRegistry("Path3")
 
             If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
                 Dim Str As String = System.IO.Path.GetFileName(OpenFileDialog1.FileName).ToString
@@ -615,10 +622,10 @@ Public Class Form1
                 ' Picture field stores the name without folder or extension.
                 Str = Strings.Left(Str, Str.Length - 4)
                 txtBoxPicture.Text = Str
-                ' The image is looked up in the path3 folder, not where the file was picked. A
+                ' The image is looked up in the Path3 folder, not where the file was picked. A
                 ' bitmap chosen from another folder sets the name but shows no picture.
-                If System.IO.File.Exists(ReadFromRegistry("path3") & "\" & txtBoxPicture.Text & ".bmp") = True Then
-                    LeaderPicture.Image = Image.FromFile(ReadFromRegistry("path3") & "\" & txtBoxPicture.Text & ".bmp")
+                If System.IO.File.Exists(ReadFromRegistry("Path3") & Path.DirectorySeparatorChar & txtBoxPicture.Text & ".bmp") = True Then
+                    LeaderPicture.Image = Image.FromFile(ReadFromRegistry("Path3") & Path.DirectorySeparatorChar & txtBoxPicture.Text & ".bmp")
                 End If
             End If
         End If
@@ -706,8 +713,8 @@ Public Class Form1
 
     ''' <summary>
     ''' Returns the named value under HKCU\Software\HoiLeaderEditor, or Nothing when the key is
-    ''' missing. Callers use "Path2" as the folder for opening lists and "path3" for portraits.
-    ''' Registry value names are not case-sensitive.
+    ''' missing. Callers use "Path2" as the folder for opening lists and "Path3" for portraits.
+    ''' Value names must match the case FrmOptions writes them in.
     ''' </summary>
     Public Function ReadFromRegistry(ByVal key As String)
         Try

@@ -69,21 +69,35 @@ Partial Public Class FrmOptions
         Me.FolderBrowserDialog1.SelectedPath = ReadFromRegistry("Path1")    'set the default path of the folderbrowserdialog1
         If Me.FolderBrowserDialog1.ShowDialog = DialogResult.OK Then    'show the folder browser dialog
             Me.TxtBoxMainDir.Text = Me.FolderBrowserDialog1.SelectedPath    'set the main directory to the selected path
-            ' Picking a main folder overwrites both derived boxes. For example, C:\Games\HOI gives
-            ' C:\Games\HOI\db\leaders and C:\Games\HOI\GFX\Interface\pics.
-            Me.TxtBoxLeaderDir.Text = Me.TxtBoxMainDir.Text + "\db\leaders"    'set the leader directory text to the selected path + \db\ leaders
-            Me.TxtBoxPictureDir.Text = Me.TxtBoxMainDir.Text + "\GFX\Interface\pics"    'set the picture directory text,  to the selected path + \GFX\Interface\pics
+            ' Picking a main folder overwrites both derived boxes. For example, /games/hoi gives
+            ' /games/hoi/db/leaders and /games/hoi/GFX/Interface/pics.
+            Me.TxtBoxLeaderDir.Text = System.IO.Path.Combine(Me.TxtBoxMainDir.Text, "db", "leaders")    'set the leader directory text to the selected path + db/leaders
+            Me.TxtBoxPictureDir.Text = System.IO.Path.Combine(Me.TxtBoxMainDir.Text, "GFX", "Interface", "pics")    'set the picture directory text,  to the selected path + GFX/Interface/pics
         End If
 
     End Sub
 
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.FolderBrowserDialog1.SelectedPath = ReadFromRegistry("Path2")    'start from the stored leader directory
+        If Me.FolderBrowserDialog1.ShowDialog = DialogResult.OK Then
+            Me.TxtBoxLeaderDir.Text = Me.FolderBrowserDialog1.SelectedPath
+        End If
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.FolderBrowserDialog1.SelectedPath = ReadFromRegistry("Path3")    'start from the stored picture directory
+        If Me.FolderBrowserDialog1.ShowDialog = DialogResult.OK Then
+            Me.TxtBoxPictureDir.Text = Me.FolderBrowserDialog1.SelectedPath
+        End If
+    End Sub
+
     Private Sub FrmOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' Registry value names are not case-sensitive, so "path1" reads the value saved as
-        ' "Path1". A missing value leaves the box empty.
-        Me.TxtBoxMainDir.Text = ReadFromRegistry("path1")   'read path1 from the registry and show it in the textbox
-        Me.TxtBoxLeaderDir.Text = ReadFromRegistry("path2") 'read path2 from the registry and show it in the textbox
-        Me.TxtBoxPictureDir.Text = ReadFromRegistry("path3")    'read path3 from the registry and show it in the textbox
+        ' Values are read under the names BtnOk_Click writes, in the same case. A missing value
+        ' leaves the box empty.
+        Me.TxtBoxMainDir.Text = ReadFromRegistry("Path1")   'read Path1 from the registry and show it in the textbox
+        Me.TxtBoxLeaderDir.Text = ReadFromRegistry("Path2") 'read Path2 from the registry and show it in the textbox
+        Me.TxtBoxPictureDir.Text = ReadFromRegistry("Path3")    'read Path3 from the registry and show it in the textbox
         ' Any stored value other than "1", including a missing one, leaves the box unchecked.
         If ReadFromRegistry("UseLeaderPic") = "1" Then
             Me.ChkBoxLeaderPic.Checked = True
