@@ -86,7 +86,9 @@ Public MustInherit Class UiTest
         Return file
     End Function
 
+    ''' <summary>Opens a list from the leader folder set in Options, where the Open dialog starts.</summary>
     Protected Sub OpenList(ByVal ParamArray rows() As String)
+        SetOption("Path2", Dir)
         Answer(Choose(WriteList("leaders.csv", rows)))
         Click(F.ToolBarButton2)
     End Sub
