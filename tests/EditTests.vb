@@ -53,12 +53,17 @@ Public Class EditTests
         Next
     End Sub
 
-    <Fact>
-    Sub SelectionShowsTypeArtAndPortraitFromPictureFolder()
+    ''' <summary>Puts Face.bmp in the picture folder set in Options.</summary>
+    Private Sub AddPortrait()
         Using face As New Bitmap(4, 4)
             face.Save(Path.Combine(Dir, "Face.bmp"), ImageFormat.Bmp)
         End Using
         SetOption("Path3", Dir)
+    End Sub
+
+    <Fact>
+    Sub SelectionShowsTypeArtAndPortraitFromPictureFolder()
+        AddPortrait()
         OpenList("Rommel;7;GER;3;0;4;5;6;0;Face;x;", "Halsey;8;USA;2;0;3;1;2;1;None;x;", "Galland;9;GER;1;0;2;3;4;2;Face;x;", "Odd;10;GER;1;0;2;3;4;5;Face;x;")
         Pick(0)
         Assert.True(F.LeaderBGImage.Visible AndAlso F.LeaderBGImage.Image IsNot Nothing)
@@ -75,10 +80,7 @@ Public Class EditTests
 
     <Fact>
     Sub PortraitButtonSetsPictureNameAndShowsIt()
-        Using face As New Bitmap(4, 4)
-            face.Save(Path.Combine(Dir, "Face.bmp"), ImageFormat.Bmp)
-        End Using
-        SetOption("Path3", Dir)
+        AddPortrait()
         OpenList("Rommel;7;GER;3;0;4;5;6;3;Old;x;")
         Pick(0)
         Answer(Choose(Path.Combine(Dir, "Face.bmp")))
