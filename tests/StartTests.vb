@@ -23,22 +23,17 @@ Public Class StartTests
     <Fact>
     Sub ExitAsksOnceYesClosesNoKeeps()
         Dim asked As Integer = 0
-        Answer(Sub(w)
-                   asked += 1
-                   Press("No")(w)
-               End Sub)
+        Dim say As Func(Of String, Action(Of Form)) = Function(answer) Sub(w)
+                                                                          asked += 1
+                                                                          Press(answer)(w)
+                                                                      End Sub
+        Answer(say("No"))
         F.MenuItem2.PerformClick()
         Assert.Equal(1, asked)
         Assert.False(F.IsDisposed)
 
         ' A second question is answered No, so a close that asks again stays open and is seen.
-        Answer(Sub(w)
-                   asked += 1
-                   Press("Yes")(w)
-               End Sub, Sub(w)
-                            asked += 1
-                            Press("No")(w)
-                        End Sub)
+        Answer(say("Yes"), say("No"))
         F.MenuItem2.PerformClick()
         Assert.Equal(2, asked)
         Assert.True(F.IsDisposed)
