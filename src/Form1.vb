@@ -357,9 +357,12 @@ Public Class Form1
     End Sub
 
     Sub CopyLeader()
-        ' Clone copies every subitem, so the copy has the same ID as its source. The copy is
-        ' inserted directly below the source.
-        Dim lvi As ListViewItem = ListView1.SelectedItems.Item(0).Clone()
+        ' The copy is a new item with the source's Name and columns 1 to 10, so it has the same
+        ' ID as its source. The copy is inserted directly below the source.
+        Dim lvi As New ListViewItem(ListView1.SelectedItems.Item(0).Text)
+        For C As Integer = 1 To 10
+            lvi.SubItems.Add(ListView1.SelectedItems.Item(0).SubItems(C).Text)
+        Next
         Dim N As Integer = ListView1.SelectedItems.Item(0).Index + 1
         ListView1.Items.Insert(N, lvi)
         Panel1.Enabled = True
