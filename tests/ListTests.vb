@@ -50,7 +50,7 @@ Public Class ListTests
         Pick(0)
         F.txtBoxName.Text = "First"
         F.MenuItem18.PerformClick()
-        Assert.Equal({"First", "First", "Unnamed Leader"}, F.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+        Assert.Equal("First,First,Unnamed Leader", Names())
         Assert.Equal(Row(0), Row(1))
         Assert.Equal(F.ListView1.Items(1).Bounds.Y, F.ListView1.Items(1).SubItems(1).Bounds.Y)
         Assert.False(F.ListView1.Items(1).Selected)
