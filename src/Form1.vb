@@ -45,8 +45,10 @@ Public Class Form1
                 ' LeaderPicture and LeaderBGImage share a location. LeaderPicture was added to
                 ' Panel1 first, so it is drawn in front of the background.
                 LeaderPicture.Visible = True
+                If Not LeaderPicture.Image Is Nothing Then LeaderPicture.Image.Dispose()
                 LeaderPicture.Image = Nothing
                 LeaderBGImage.Visible = True
+                If Not LeaderBGImage.Image Is Nothing Then LeaderBGImage.Image.Dispose()
                 LeaderBGImage.Image = Nothing
                 ' Background art is chosen by type from the application folder. Any other type
                 ' hides it.
@@ -262,10 +264,9 @@ Public Class Form1
                 inObj = New StreamReader(OpenFileDialog1.FileName)
                 While inObj.Peek() <> -1
                     Str = Split(inObj.ReadLine(), ";")
-                    ' Any line whose first field contains "name", in any case, is treated as the
-                    ' header row that SaveFile writes, and the next line is read in its place.
-                    ' This test runs on every line, not only the first.
-                    If InStr(LCase(Str(0)), "name") Then Str = Split(inObj.ReadLine(), ";")
+                    ' A first line whose first field contains "name", in any case, is treated as
+                    ' the header row that SaveFile writes, and the next line is read in its place.
+                    If I = 0 AndAlso InStr(LCase(Str(0)), "name") Then Str = Split(inObj.ReadLine(), ";")
                     ' Each line needs at least 11 fields. A shorter line raises an exception, and
                     ' the catch below clears the whole list. Lines written by SaveFile have 12
                     ' fields; the last is empty because of the trailing semicolon.
@@ -286,6 +287,7 @@ Public Class Form1
                 End While
             Catch ex As Exception
                 MessageBox.Show("An error occurred while reading the selected file", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                If Not inObj Is Nothing Then inObj.Close()
                 ListView1.Items.Clear()
                 StatusBar1.Text = ""
                 Exit Sub
@@ -369,13 +371,13 @@ Public Class Form1
     End Sub
 
     Sub RemoveLeader()
-        ' After removal nothing is selected, so Del is disabled. Once the list is empty, the
-        ' editor panel and the menus that need a leader are turned off.
+        ' After removal nothing is selected, so Del and the Delete and Edit menus are disabled.
+        ' Once the list is empty, the editor panel and the menus that need a leader are turned off.
         ListView1.SelectedItems(0).Remove()
         ToolBar1.Buttons(4).Enabled = False
-        MenuItem11.Enabled = True
-        MenuItem9.Enabled = True
-        MenuItem16.Enabled = True
+        MenuItem11.Enabled = False
+        MenuItem9.Enabled = False
+        MenuItem16.Enabled = False
         LeaderBGImage.Visible = True
         StatusBar1.Text = ListView1.Items.Count & " leaders"
         If ListView1.Items.Count = 0 Then
@@ -610,6 +612,11 @@ Public Class Form1
 
     End Sub
 
+    ' Space toggles the selected trait without a selection change, so the sum is rebuilt here too.
+    Private Sub ChkListBoxTrait_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ChkListBoxTrait.KeyUp
+        If e.KeyCode = Keys.Space AndAlso ChkListBoxTrait.SelectedIndex >= 0 Then ChkListBoxTrait_SelectedIndexChanged(sender, e)
+    End Sub
+
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         If ListView1.SelectedItems.Count > 0 Then
@@ -727,7 +734,8 @@ Public Class Form1
             subKey = reg.OpenSubKey("Software\HoiLeaderEditor")
             If Not subKey Is Nothing Then
                 ' The return type is Object. GetValue returns Nothing for an absent value.
-                Return subKey.GetValue(key)
+                ReadFromRegistry = subKey.GetValue(key)
+                subKey.Close()
             End If
             Exit Function
         Catch ex As Exception

@@ -46,7 +46,8 @@ Partial Public Class FrmOptions
             Dim BaseKey As RegistryKey = Registry.CurrentUser   'select the current users softkey from within the registry 
             Dim ApplicationKey As RegistryKey = BaseKey.OpenSubKey("Software\HoiLeaderEditor")  'open the key, under software\HoiLeaderEditor
             If Not ApplicationKey Is Nothing Then   'check if the key exists
-                Return ApplicationKey.GetValue(key) 'if it does, return the value from the key (path1: for the main directory)
+                ReadFromRegistry = ApplicationKey.GetValue(key) 'if it does, return the value from the key (path1: for the main directory)
+                ApplicationKey.Close()
             End If
         Catch ex As Exception   'error message
             MessageBox.Show("An error occured while trying to read preselected path from the registry.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -60,6 +61,7 @@ Partial Public Class FrmOptions
             ' first save also sets the key up.
             Dim ApplicationKey As RegistryKey = BaseKey.CreateSubKey("Software\HoiLeaderEditor")   'create a new key, under software\HoiLeaderEditor
             ApplicationKey.SetValue(key, value) 'write to the registry
+            ApplicationKey.Close()
         Catch ex As Exception   'error message
             MessageBox.Show("An error occured while trying to write the selected path to the registry.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

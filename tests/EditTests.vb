@@ -51,6 +51,11 @@ Public Class EditTests
             F.ChkListBoxTrait.SelectedIndex = t.Item2
             Assert.Equal(t.Item4, F.ListView1.Items(t.Item1).SubItems(4).Text)
         Next
+        ' Space toggles the selected trait without changing the selection.
+        Raise(F.ChkListBoxTrait, "OnKeyDown", New KeyEventArgs(Keys.Space))
+        Raise(F.ChkListBoxTrait, "OnKeyPress", New KeyPressEventArgs(" "c))
+        Raise(F.ChkListBoxTrait, "OnKeyUp", New KeyEventArgs(Keys.Space))
+        Assert.Equal("20480", F.ListView1.Items(2).SubItems(4).Text)
     End Sub
 
     ''' <summary>Puts Face.bmp in the picture folder set in Options.</summary>

@@ -26,19 +26,21 @@ Public Class ListTests
     <Fact>
     Sub EachSaveWritesTheListThatOpensBackTheSame()
         OpenList("Rommel;7;GER;3;37;4;5;6;0;Face;x;", "Halsey;8;USA;2;9216;3;1;2;1;Pic;x;")
+        F.MenuItem15.PerformClick()
         Dim saves As New Dictionary(Of String, Action) From {
             {"toolbar.csv", Sub() Click(F.ToolBarButton6)}, {"file.csv", Sub() F.MenuItem5.PerformClick()}, {"list.csv", Sub() F.MenuItem14.PerformClick()}}
         For Each save In saves
             Answer(Choose(Path.Combine(Dir, save.Key)))
             save.Value.Invoke()
-            Assert.Equal({Header, "Rommel;7;GER;3;37;4;5;6;0;Face;x;", "Halsey;8;USA;2;9216;3;1;2;1;Pic;x;"}, File.ReadAllLines(Path.Combine(Dir, save.Key)))
+            Assert.Equal({Header, "Rommel;7;GER;3;37;4;5;6;0;Face;x;", "Halsey;8;USA;2;9216;3;1;2;1;Pic;x;", "Unnamed Leader;111;XXX;0;0;0;0;0;0;Unknown;x;"}, File.ReadAllLines(Path.Combine(Dir, save.Key)))
             Assert.Equal("HOI Leader Editor - " & save.Key, F.Text)
         Next
         F.ListView1.Items.Clear()
-        Answer(Choose(Path.Combine(Dir, "list.csv")))
+        Answer(Choose(Path.Combine(Dir, "list.csv")), Press("OK"))
         Click(F.ToolBarButton2)
         Assert.Equal("Halsey;8;USA;2;9216;3;1;2;1;Pic;x", Row(1))
-        Assert.Equal(2, F.ListView1.Items.Count)
+        Assert.Equal("Unnamed Leader;111;XXX;0;0;0;0;0;0;Unknown;x", Row(2))
+        Assert.Equal(3, F.ListView1.Items.Count)
     End Sub
 
     <Fact>
@@ -56,6 +58,7 @@ Public Class ListTests
         Assert.False(F.ListView1.Items(1).Selected)
 
         F.MenuItem11.PerformClick()
+        Assert.False(F.MenuItem9.Enabled Or F.MenuItem11.Enabled Or F.MenuItem16.Enabled)
         Pick(0)
         Click(F.ToolBarButton3)
         Pick(0)
