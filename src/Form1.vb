@@ -298,7 +298,7 @@ Public Class Form1
             ' Reordering ToolBar1.Buttons changes which button these lines affect.
             ToolBar1.Buttons(1).Enabled = True
             ToolBar1.Buttons(4).Enabled = False
-            Me.Text = "HOI Leader Editor" & " - " & System.IO.Path.GetFileName(OpenFileDialog1.FileName).ToString
+            Me.Text = "HOI Leader Editor" & " - " & System.IO.Path.GetFileName(OpenFileDialog1.FileName)
 
             Dim ch As ColumnHeader
             For Each ch In ListView1.Columns
@@ -336,7 +336,7 @@ Public Class Form1
                 OutObj.Write(vbCrLf)
             Next
             OutObj.Close()
-            Me.Text = "HOI Leader Editor" & " - " & System.IO.Path.GetFileName(SaveFileDialog1.FileName).ToString
+            Me.Text = "HOI Leader Editor" & " - " & System.IO.Path.GetFileName(SaveFileDialog1.FileName)
         End If
     End Sub
 
@@ -534,7 +534,7 @@ Public Class Form1
                 ' IDs are renumbered in display order, so after a column sort they follow the
                 ' sorted order. Example: a first ID of 500 with three rows gives 500, 501, 502.
                 ' CInt throws if the first ID is not a number.
-                lvi.SubItems(1).Text = CInt(Num + i)
+                lvi.SubItems(1).Text = Num + i
                 i = i + 1
             Next
         End If
@@ -578,7 +578,7 @@ Public Class Form1
         If ListView1.SelectedItems.Count > 0 Then
 
             Select Case val
-                Case CInt("0") 'land leader 
+                Case 0 'land leader 
                     ListView1.Items(ListView1.SelectedItems.Item(0).Index).SubItems(3).Text = txtboxRank.Text
                     If ChkListBoxTrait.GetItemCheckState(0) = CheckState.Checked Then sum = sum + 1
                     If ChkListBoxTrait.GetItemCheckState(1) = CheckState.Checked Then sum = sum + 2
@@ -591,14 +591,14 @@ Public Class Form1
                     If ChkListBoxTrait.GetItemCheckState(8) = CheckState.Checked Then sum = sum + 256
                     If ChkListBoxTrait.GetItemCheckState(9) = CheckState.Checked Then sum = sum + 512
 
-                Case CInt("1") 'navy leader
+                Case 1 'navy leader
 
                     If ChkListBoxTrait.GetItemCheckState(0) = CheckState.Checked Then sum = sum + 1024
                     If ChkListBoxTrait.GetItemCheckState(1) = CheckState.Checked Then sum = sum + 2048
                     If ChkListBoxTrait.GetItemCheckState(2) = CheckState.Checked Then sum = sum + 4096
                     If ChkListBoxTrait.GetItemCheckState(3) = CheckState.Checked Then sum = sum + 8192
 
-                Case CInt("2") 'Airforce leader
+                Case 2 'Airforce leader
                     If ChkListBoxTrait.GetItemCheckState(0) = CheckState.Checked Then sum = sum + 4096
                     If ChkListBoxTrait.GetItemCheckState(1) = CheckState.Checked Then sum = sum + 8192
                     If ChkListBoxTrait.GetItemCheckState(2) = CheckState.Checked Then sum = sum + 16384
@@ -627,7 +627,7 @@ Public Class Form1
             OpenFileDialog1.InitialDirectory = ReadFromRegistry("Path3")
 
             If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-                Dim Str As String = System.IO.Path.GetFileName(OpenFileDialog1.FileName).ToString
+                Dim Str As String = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
                 ' Drops the four characters of ".bmp", so "Portrait.bmp" becomes "Portrait". The
                 ' Picture field stores the name without folder or extension.
                 Str = Strings.Left(Str, Str.Length - 4)
@@ -683,7 +683,7 @@ Public Class Form1
     End Sub
 
     Sub MoveItemDown()
-        If ListView1.SelectedItems.Count > 0 AndAlso CInt(ListView1.Items.Count - 1) > ListView1.SelectedItems(0).Index Then
+        If ListView1.SelectedItems.Count > 0 AndAlso ListView1.Items.Count - 1 > ListView1.SelectedItems(0).Index Then
             Dim Lvi As ListViewItem = ListView1.SelectedItems(0)
             ' N is taken before Remove. Example: with A, B, C and A selected, N = 1. Removal
             ' leaves B, C, and inserting at 1 gives B, A, C. The guard keeps the last item from
