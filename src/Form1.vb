@@ -34,8 +34,8 @@ Public Class Form1
             txtboxRank.Text = ListView1.SelectedItems.Item(0).SubItems(3).Text
             txtBoxType.Text = ListView1.SelectedItems.Item(0).SubItems(8).Text
             ' The Type box must be filled before these two calls, since both select on its text.
-            FillCmbListBoxTrait()
-            SetCmbListBoxTraits()
+            FillChkListBoxTrait()
+            SetChkListBoxTraits()
             txtBoxExperience.Text = ListView1.SelectedItems.Item(0).SubItems(6).Text
             txtBoxLoyalty.Text = ListView1.SelectedItems.Item(0).SubItems(7).Text
             txtBoxSkill.Text = ListView1.SelectedItems.Item(0).SubItems(5).Text
@@ -88,10 +88,10 @@ Public Class Form1
 
     ''' <summary>
     ''' Item order is the bit order. For land, item n is bit 2^n; navy starts at 1024 and air at
-    ''' 4096. Adding or reordering entries here must be matched in SetCmbListBoxTraits and
+    ''' 4096. Adding or reordering entries here must be matched in SetChkListBoxTraits and
     ''' ChkListBoxTrait_SelectedIndexChanged. Any other type leaves the list empty.
     ''' </summary>
-    Sub FillCmbListBoxTrait()
+    Sub FillChkListBoxTrait()
         ChkListBoxTrait.Items.Clear()
         Select Case txtBoxType.Text
             Case "0" 'land leader 
@@ -124,111 +124,111 @@ Public Class Form1
     ''' Decodes the Traits value into check marks, testing the highest bit first and subtracting
     ''' each bit it finds. Land uses bits 1 to 512, navy uses 1024 to 8192, and air uses 4096 to
     ''' 131072. Example: a land value of 37 = 32 + 4 + 1 checks items 5, 2 and 0. The trait list
-    ''' must already hold the items for the current type, so FillCmbListBoxTrait has to run first.
+    ''' must already hold the items for the current type, so FillChkListBoxTrait has to run first.
     ''' </summary>
-    Sub SetCmbListBoxTraits()
+    Sub SetChkListBoxTraits()
         ' CInt throws on an empty or non-numeric Traits field.
-        Dim ind As Integer = CInt(ListView1.SelectedItems.Item(0).SubItems(4).Text)
+        Dim traits As Integer = CInt(ListView1.SelectedItems.Item(0).SubItems(4).Text)
 
         Select Case txtBoxType.Text
             Case "0" 'land leader
-                If ind >= 512 Then
+                If traits >= 512 Then
                     ChkListBoxTrait.SetItemChecked(9, True)
-                    ind = ind - 512
+                    traits = traits - 512
                 End If
-                If ind >= 256 Then
+                If traits >= 256 Then
                     ChkListBoxTrait.SetItemChecked(8, True)
-                    ind = ind - 256
+                    traits = traits - 256
                 End If
-                If ind >= 128 Then
+                If traits >= 128 Then
                     ChkListBoxTrait.SetItemChecked(7, True)
-                    ind = ind - 128
+                    traits = traits - 128
                 End If
-                If ind >= 64 Then
+                If traits >= 64 Then
                     ChkListBoxTrait.SetItemChecked(6, True)
-                    ind = ind - 64
+                    traits = traits - 64
                 End If
-                If ind >= 32 Then
+                If traits >= 32 Then
                     ChkListBoxTrait.SetItemChecked(5, True)
-                    ind = ind - 32
+                    traits = traits - 32
                 End If
-                If ind >= 16 Then
+                If traits >= 16 Then
                     ChkListBoxTrait.SetItemChecked(4, True)
-                    ind = ind - 16
+                    traits = traits - 16
                 End If
-                If ind >= 8 Then
+                If traits >= 8 Then
                     ChkListBoxTrait.SetItemChecked(3, True)
-                    ind = ind - 8
+                    traits = traits - 8
                 End If
-                If ind >= 4 Then
+                If traits >= 4 Then
                     ChkListBoxTrait.SetItemChecked(2, True)
-                    ind = ind - 4
+                    traits = traits - 4
                 End If
-                If ind >= 2 Then
+                If traits >= 2 Then
                     ChkListBoxTrait.SetItemChecked(1, True)
-                    ind = ind - 2
+                    traits = traits - 2
                 End If
-                If ind >= 1 Then
+                If traits >= 1 Then
                     ChkListBoxTrait.SetItemChecked(0, True)
-                    ind = ind - 1
+                    traits = traits - 1
                 End If
             Case "1" 'navy leader 
                 ' Bits below 1024 are not shown for a navy leader, so they are not kept when the
                 ' sum is rebuilt.
-                If ind >= 8192 Then
+                If traits >= 8192 Then
                     ChkListBoxTrait.SetItemChecked(3, True)
-                    ind = ind - 8192
+                    traits = traits - 8192
                 End If
 
-                If ind >= 4096 Then
+                If traits >= 4096 Then
                     ChkListBoxTrait.SetItemChecked(2, True)
-                    ind = ind - 4096
+                    traits = traits - 4096
                 End If
-                If ind >= 2048 Then
+                If traits >= 2048 Then
                     ChkListBoxTrait.SetItemChecked(1, True)
-                    ind = ind - 2048
+                    traits = traits - 2048
                 End If
 
-                If ind >= 1024 Then
+                If traits >= 1024 Then
                     ChkListBoxTrait.SetItemChecked(0, True)
-                    ind = ind - 1024
+                    traits = traits - 1024
                 End If
 
 
             ' Superior Tactician (4096) and Spotter (8192) use the same bits as for a navy leader,
             ' so a stored value decodes to the same two traits under either type.
             Case "2" 'Airforce leader
-                If ind >= 131072 Then
+                If traits >= 131072 Then
                     ChkListBoxTrait.SetItemChecked(5, True)
-                    ind = ind - 131072
+                    traits = traits - 131072
                 End If
 
-                If ind >= 65536 Then
+                If traits >= 65536 Then
                     ChkListBoxTrait.SetItemChecked(4, True)
-                    ind = ind - 65536
+                    traits = traits - 65536
                 End If
-                If ind >= 32768 Then
+                If traits >= 32768 Then
                     ChkListBoxTrait.SetItemChecked(3, True)
-                    ind = ind - 32768
+                    traits = traits - 32768
                 End If
-                If ind >= 16384 Then
+                If traits >= 16384 Then
                     ChkListBoxTrait.SetItemChecked(2, True)
-                    ind = ind - 16384
+                    traits = traits - 16384
                 End If
 
-                If ind >= 8192 Then
+                If traits >= 8192 Then
                     ChkListBoxTrait.SetItemChecked(1, True)
-                    ind = ind - 8192
+                    traits = traits - 8192
                 End If
-                If ind >= 4096 Then
+                If traits >= 4096 Then
                     ChkListBoxTrait.SetItemChecked(0, True)
-                    ind = ind - 4096
+                    traits = traits - 4096
                 End If
         End Select
     End Sub
 
     ''' <summary>
-    ''' The trait list is also emptied; FillCmbListBoxTrait rebuilds it on the next click.
+    ''' The trait list is also emptied; FillChkListBoxTrait rebuilds it on the next click.
     ''' </summary>
     Sub EmptyControls()
         txtBoxName.Clear()
@@ -573,11 +573,11 @@ Public Class Form1
 
         ' CInt throws if the Type box is empty or not a number. A type other than 0, 1 or 2 writes
         ' 0.
-        Dim val As Integer = CInt(txtBoxType.Text) 'land leader 
+        Dim leaderType As Integer = CInt(txtBoxType.Text)
         Dim sum As Integer
         If ListView1.SelectedItems.Count > 0 Then
 
-            Select Case val
+            Select Case leaderType
                 Case 0 'land leader 
                     ListView1.Items(ListView1.SelectedItems.Item(0).Index).SubItems(3).Text = txtboxRank.Text
                     If ChkListBoxTrait.GetItemCheckState(0) = CheckState.Checked Then sum = sum + 1
@@ -673,8 +673,8 @@ Public Class Form1
             txtBoxCountry.Text = ListView1.SelectedItems.Item(0).SubItems(2).Text
             txtboxRank.Text = ListView1.SelectedItems.Item(0).SubItems(3).Text
             txtBoxType.Text = ListView1.SelectedItems.Item(0).SubItems(8).Text
-            FillCmbListBoxTrait()
-            SetCmbListBoxTraits()
+            FillChkListBoxTrait()
+            SetChkListBoxTraits()
             txtBoxExperience.Text = ListView1.SelectedItems.Item(0).SubItems(6).Text
             txtBoxLoyalty.Text = ListView1.SelectedItems.Item(0).SubItems(7).Text
             txtBoxSkill.Text = ListView1.SelectedItems.Item(0).SubItems(5).Text
@@ -697,8 +697,8 @@ Public Class Form1
             txtBoxCountry.Text = ListView1.SelectedItems.Item(0).SubItems(2).Text
             txtboxRank.Text = ListView1.SelectedItems.Item(0).SubItems(3).Text
             txtBoxType.Text = ListView1.SelectedItems.Item(0).SubItems(8).Text
-            FillCmbListBoxTrait()
-            SetCmbListBoxTraits()
+            FillChkListBoxTrait()
+            SetChkListBoxTraits()
             txtBoxExperience.Text = ListView1.SelectedItems.Item(0).SubItems(6).Text
             txtBoxLoyalty.Text = ListView1.SelectedItems.Item(0).SubItems(7).Text
             txtBoxSkill.Text = ListView1.SelectedItems.Item(0).SubItems(5).Text
