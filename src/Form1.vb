@@ -24,7 +24,7 @@ Public Class Form1
     End Sub
 
     Private Sub ListView1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.Click
-        If ListView1.Items.Count >= 0 Then
+        If ListView1.SelectedItems.Count > 0 Then
             Panel1.Enabled = True
             MenuItem18.Enabled = True
             MenuItem22.Enabled = True

@@ -58,6 +58,7 @@ Public Class ListTests
         Assert.False(F.ListView1.Items(1).Selected)
 
         F.MenuItem11.PerformClick()
+        Raise(F.ListView1, "OnClick", EventArgs.Empty)
         Assert.False(F.MenuItem9.Enabled Or F.MenuItem11.Enabled Or F.MenuItem16.Enabled)
         Pick(0)
         Click(F.ToolBarButton3)
